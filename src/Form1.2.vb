@@ -366,7 +366,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub TextBox101_KeyPress(sender As Object, e As KeyPressEventArgs) _
-             Handles TextBox102.KeyPress
+             Handles TextBox101.KeyPress
         ' Only digits and control keys reach the box, and Enter (code 13) also triggers Button1.
         e.Handled = Not IsNumeric(e.KeyChar) And Not Char.IsControl(e.KeyChar)
         If Asc(e.KeyChar) = 13 Then

@@ -44,7 +44,7 @@ Partial Public Class Form1
     Friend WithEvents TextBox166 As System.Windows.Forms.TextBox
     Friend WithEvents Button7 As System.Windows.Forms.Button
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             ListBox1.Sorted = True
 
@@ -128,5 +128,41 @@ Partial Public Class Form1
         Catch ex As Exception
 
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Opens the workbook archivo_datos in Excel. obj_hoja_datos is its first sheet.
+    ''' </summary>
+    Sub abrir_datos()
+        obj_excel = CreateObject("Excel.Application")
+        obj_libros = obj_excel.Workbooks
+        obj_hoja_datos = obj_libros.Open(archivo_datos).Worksheets(1)
+    End Sub
+
+    ''' <summary>
+    ''' The mirror of D1: TextBox i goes into cell B(i+2), then the workbook is saved.
+    ''' </summary>
+    Sub guardar_datos()
+        For i As Int32 = 1 To 100
+            obj_hoja_datos.Range("B" & (i + 2)).Value = CType(Me.Controls("TextBox" & i), TextBox).Text
+        Next
+        obj_libros(1).Save()
+    End Sub
+
+    Sub cerrar_excel()
+        obj_libros.Close()
+        obj_excel.Quit()
+        obj_hoja_datos = Nothing
+        obj_libros = Nothing
+        obj_excel = Nothing
+    End Sub
+
+    ''' <summary>
+    ''' MOVER takes the new number from TextBox101 into slot 100, and the entry box is emptied for
+    ''' the next one.
+    ''' </summary>
+    Sub llenar_100()
+        MOVER()
+        TextBox101.Text = ""
     End Sub
 End Class

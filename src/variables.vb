@@ -6,5 +6,5 @@ Module variables
     Public obj_excel As Excel.Application
     Public obj_libros As Excel.Workbooks
     Public obj_hoja_datos As Excel.Worksheet
-    Public archivo_datos As String = "C:\Ag2\vbleonet\WindowsApplication1\datos.xlsx"
+    Public archivo_datos As String = My.Settings.archivo_datos
 End Module

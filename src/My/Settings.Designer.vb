@@ -43,6 +43,15 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("C:\Ag2\vbleonet\WindowsApplication1\datos.xlsx")>  _
+        Public ReadOnly Property archivo_datos() As String
+            Get
+                Return CType(Me("archivo_datos"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 
