@@ -375,7 +375,9 @@ Partial Public Class Form1
     End Sub
 
     Private Sub TextBox145_TextChanged(sender As Object, e As EventArgs) _
-        Handles TextBox142.TextChanged
+        Handles TextBox142.TextChanged, TextBox106.TextChanged, TextBox107.TextChanged, TextBox108.TextChanged,
+        TextBox109.TextChanged, TextBox110.TextChanged, TextBox111.TextChanged, TextBox112.TextChanged,
+        TextBox113.TextChanged, TextBox114.TextChanged
         ' The flag is 1 when two of the three numbers share a digit in the same position or any
         ' digit box is empty, because then some of the 27 mixes repeat or are incomplete. For 123
         ' and 145 the first digits match, so the flag is 1.
@@ -389,7 +391,8 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub TextBox103_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBox103_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) _
+        Handles TextBox103.TextChanged, TextBox104.TextChanged, TextBox105.TextChanged
         Try
             ' Splits the numbers into digits by position: 106 to 108 hold the first digits of the
             ' three numbers, 109 to 111 the second, and 112 to 114 the third. A number shorter
@@ -472,11 +475,10 @@ Partial Public Class Form1
             ' Takes the "nnn nnn nnn" tail of a log line. The fixed positions hold only for
             ' three-digit numbers, since shorter ones shift every position.
             TextBox142.Text = Microsoft.VisualBasic.Right(ListBox1.SelectedItem, 11)
-            ' Rebuilds each number with its third digit first, so "123 456 789" gives "312", "645"
-            ' and "978".
-            TextBox103.Text = Mid(TextBox142.Text, 3, 1) & Mid(TextBox142.Text, 1, 1) & Mid(TextBox142.Text, 2, 1)
-            TextBox104.Text = Mid(TextBox142.Text, 7, 1) & Mid(TextBox142.Text, 5, 1) & Mid(TextBox142.Text, 6, 1)
-            TextBox105.Text = Mid(TextBox142.Text, 11, 1) & Mid(TextBox142.Text, 9, 1) & Mid(TextBox142.Text, 10, 1)
+            ' Takes the three numbers back, so "123 456 789" gives "123", "456" and "789".
+            TextBox103.Text = Mid(TextBox142.Text, 1, 3)
+            TextBox104.Text = Mid(TextBox142.Text, 5, 3)
+            TextBox105.Text = Mid(TextBox142.Text, 9, 3)
 
             los_27()
             Dim elementos As TextBox
