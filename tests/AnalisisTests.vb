@@ -12,7 +12,8 @@ Public Class AnalisisTests
     End Function
 
     Private Function Linea(a As String, b As String, c As String) As String
-        Dim cuenta = Mezclas(a, b, c).Sum(Function(m) Numeros().Count(Function(x) x = m))
+        Dim cien = Numeros()
+        Dim cuenta = Mezclas(a, b, c).Sum(Function(m) cien.Count(Function(x) x = m))
         Return cuenta & " " & a & " " & b & " " & c
     End Function
 
