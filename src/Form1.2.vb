@@ -301,6 +301,7 @@ Partial Public Class Form1
                 guardar_datos()
                 cerrar_excel()
                 Button2.Enabled = False
+                ListBox2.Items.Clear()
                 ListView1.Items.Clear()
                 LlenarAg()
                 ' Distinct removes repeated numbers from ListBox2 only. ListView1, which the match

@@ -29,15 +29,30 @@ Public Class DatosTests
         Caja(100).Text = "999"
         Dim guardados = Numeros()
 
-        forma.abrir_datos()
-        forma.guardar_datos()
-        forma.cerrar_excel()
+        ResponderSi()
+        forma.Button2.PerformClick()
         Assert.Null(obj_excel)
         Assert.Equal(guardados, Hoja())
+        Assert.Equal(guardados.Distinct().ToArray(), forma.ListBox2.Items.Cast(Of String)().ToArray())
 
         forma.limpiarAg()
         forma.Button3.PerformClick()
         Assert.Equal(guardados, Numeros())
+    End Sub
+
+    ''' <summary>Answers the coming MsgBox with Yes, as the user would.</summary>
+    Private Sub ResponderSi()
+        Dim reloj As New System.Windows.Forms.Timer With {.Interval = 100}
+        AddHandler reloj.Tick, Sub()
+                                   For Each dialogo As Form In Application.OpenForms
+                                       If dialogo IsNot forma Then
+                                           reloj.Dispose()
+                                           dialogo.DialogResult = DialogResult.Yes
+                                           Exit For
+                                       End If
+                                   Next
+                               End Sub
+        reloj.Start()
     End Sub
 
     <Fact>
