@@ -503,9 +503,8 @@ End Class
 
 Module Module1
     Public Function GetFormByName(ByVal formName As String) As Form
-        Dim o As Microsoft.Office.Interop.Excel.Application = New Microsoft.Office.Interop.Excel.ApplicationClass
         If formName = String.Empty Then Return Nothing
-        For Each f As Form In CObj(o).OpenForms
+        For Each f As Form In Application.OpenForms
             If f.Name.ToUpperInvariant() = formName.ToUpperInvariant Then
                 Return f
             End If

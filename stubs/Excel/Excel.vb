@@ -15,17 +15,6 @@ Public Class Application
     End Sub
 End Class
 
-Public Class ApplicationClass
-    Inherits Application
-
-    ' What GetFormByName walks: the program's open forms.
-    Public ReadOnly Property OpenForms As Global.System.Windows.Forms.FormCollection
-        Get
-            Return Global.System.Windows.Forms.Application.OpenForms
-        End Get
-    End Property
-End Class
-
 Public Class Workbooks
     Private ReadOnly abiertos As New List(Of Workbook)
 
