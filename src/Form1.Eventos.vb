@@ -368,9 +368,9 @@ Partial Public Class Form1
 
     Private Sub TextBox101_KeyPress(sender As Object, e As KeyPressEventArgs) _
              Handles TextBox101.KeyPress
-        ' Only digits and control keys reach the box, and Enter (code 13) also triggers Button1.
+        ' Only digits and control keys reach the box, and Enter also triggers Button1.
         e.Handled = Not IsNumeric(e.KeyChar) And Not Char.IsControl(e.KeyChar)
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             Button1.PerformClick()
         End If
     End Sub

@@ -77,7 +77,7 @@ Public Class DatosTests
         Assert.True(letra.Handled)
 
         forma.TextBox101.Text = "456"
-        tecla.Invoke(forma.TextBox101, {New KeyPressEventArgs(ChrW(13))})
+        tecla.Invoke(forma.TextBox101, {New KeyPressEventArgs(ChrW(Keys.Enter))})
 
         Assert.Equal(antes.Skip(1).Concat({"456"}).ToArray(), Numeros())
         Assert.Equal("", forma.TextBox101.Text)
