@@ -144,7 +144,7 @@ Partial Public Class Form1
     ''' </summary>
     Sub guardar_datos()
         For i As Int32 = 1 To 100
-            obj_hoja_datos.Range("B" & (i + 2)).Value = CType(Me.Controls("TextBox" & i), TextBox).Text
+            obj_hoja_datos.Range("B" & (i + 2)).Value = Me.Controls("TextBox" & i).Text
         Next
         obj_libros(1).Save()
     End Sub
