@@ -327,7 +327,7 @@ Partial Public Class Form1
             Button4.Enabled = True
             Button5.Enabled = True
             abrir_datos()
-            D1()
+            leer_datos()
             cerrar_excel()
             ListBox2.Items.Clear()
             ListView1.Items.Clear()

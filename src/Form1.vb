@@ -114,7 +114,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Sub D1()
+    Sub leer_datos()
         Dim txt As TextBox
         Try
             ' TextBox i receives cell B(i+2). For example, TextBox1 gets B3 and TextBox100 gets
@@ -140,7 +140,7 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' The mirror of D1: TextBox i goes into cell B(i+2), then the workbook is saved.
+    ''' The mirror of leer_datos: TextBox i goes into cell B(i+2), then the workbook is saved.
     ''' </summary>
     Sub guardar_datos()
         For i As Int32 = 1 To 100
